@@ -47,13 +47,13 @@ Friend Class ClsWork
 
     ''' <summary>
     ''' Values are bit flags combined with Or. A file on both sides with different content is Exist1
-    ''' Or Exist2 Or Diff, which is 7.
+    ''' Or Exist2 Or ExistDiff, which is 7.
     ''' </summary>
     Friend Enum ETypeDiff
         Aucun = 0
         Exist1 = 1
         Exist2 = 2
-        Diff = 4
+        ExistDiff = 4
         ErrLect = 8
     End Enum
 
@@ -199,7 +199,7 @@ Friend Class ClsWork
                 ' present on both sides is compared by MD5, even when sizes differ.
                 If (Rec.Size = Fic.Size) AndAlso (Me.mCtrlSimpl AndAlso Rec.GetDateModif = Fic.GetDateModif) Then Continue For
                 If Rec.GetHashMD5 <> Fic.GetHashMD5 Then
-                    Me.mLstDiff.Add(New ClsDiff(ETypeDiff.Exist1 Or ETypeDiff.Exist2 Or ETypeDiff.Diff, Rec.FullName, Fic.FullName))
+                    Me.mLstDiff.Add(New ClsDiff(ETypeDiff.Exist1 Or ETypeDiff.Exist2 Or ETypeDiff.ExistDiff, Rec.FullName, Fic.FullName))
                 End If
             ElseIf pDir1 Is Nothing Then
                 ' At the root there is no matching folder, so the expected side 2 path is built on
