@@ -82,11 +82,12 @@ Friend Class FrmPrinc
             ' The directory label is hidden while it has no text.
             LblDir.Visible = LblDir.Text.Length > 0
             LblProgress.Text = mWork.Lbl1
-            ' Maximum is set before Value. Setting Value above the previous Maximum would throw.
+            ' Maximum is set before Value, and Value is kept within it: the worker may raise the
+            ' value between the two reads, and a Value above Maximum would throw.
             PBDir.Maximum = mWork.PB1Max
-            PBDir.Value = mWork.PB1Val
+            PBDir.Value = Math.Min(mWork.PB1Val, PBDir.Maximum)
             PBFiles.Maximum = mWork.PB2Max
-            PBFiles.Value = mWork.PB2Val
+            PBFiles.Value = Math.Min(mWork.PB2Val, PBFiles.Maximum)
 
             Try
                 ' The list is rebuilt only when the number of entries changes, not on every 250 ms
