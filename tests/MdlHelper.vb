@@ -46,6 +46,8 @@ Friend Module MdlHelper
     End Sub
 
     Friend Function OpenForm(ByVal pTree As ClsTree) As FrmPrinc
+        ' A thread of an earlier test may still be ending; the tests look for the one they start.
+        PumpUntil(Function() ClsBaseThread.GetObjects(Nothing).Count = 0)
         Dim lFrm As New FrmPrinc
         lFrm.Show()
         lFrm.Browse1.Lst.Items.Add(pTree.P("1"))
@@ -57,9 +59,8 @@ Friend Module MdlHelper
     ''' <summary>Clicks the button and waits until the thread that it starts has ended.</summary>
     Friend Function RunThread(ByVal pButton As Button) As ClsBaseThread
         pButton.PerformClick()
-        Dim lThread As ClsBaseThread = Nothing
         PumpUntil(Function() ClsBaseThread.GetObjects(Nothing).Count > 0)
-        lThread = ClsBaseThread.GetObjects(Nothing)(0)
+        Dim lThread As ClsBaseThread = ClsBaseThread.GetObjects(Nothing)(0)
         PumpUntil(Function() Not lThread.IsRun)
         Return lThread
     End Function
