@@ -44,7 +44,9 @@ Public MustInherit Class ClsBaseThread
         Else
             Dim oLst As New List(Of ClsBaseThread)
             ' The snapshot is needed because worker threads call Remove while this loop runs.
-            oLst.AddRange(msLstThread)
+            SyncLock msLstThread
+                oLst.AddRange(msLstThread)
+            End SyncLock
             For Each obj In oLst
                 obj.StopThread()
             Next
@@ -82,21 +84,25 @@ Public MustInherit Class ClsBaseThread
         ' Registration happens on the worker thread, so a thread that has not reached this line is
         ' unseen by StopAllThreads.
         Add(Me)
-Boucle:
-        oOk = False
+        ' Remove is in the Finally so that a thread ended by Abort also leaves the list.
         Try
-            Thread.Sleep(500)
-            If mCanRun And msCanRun Then ProSubThread()
-        Catch ex As Exception
+Boucle:
+            oOk = False
             Try
-                ' A retry needs the handler to return True and both run flags to still be set.
-                ' Each retry waits another 500 ms.
-                If ProErrThread(ex) And msCanRun And mCanRun Then oOk = True
-            Catch ex1 As Exception
+                Thread.Sleep(500)
+                If mCanRun And msCanRun Then ProSubThread()
+            Catch ex As Exception
+                Try
+                    ' A retry needs the handler to return True and both run flags to still be set.
+                    ' Each retry waits another 500 ms.
+                    If ProErrThread(ex) And msCanRun And mCanRun Then oOk = True
+                Catch ex1 As Exception
+                End Try
             End Try
+            If oOk Then GoTo Boucle
+        Finally
+            Remove(Me)
         End Try
-        If oOk Then GoTo Boucle
-        Remove(Me)
     End Sub
 
     Friend Sub StopThread(Optional ByVal pWait As Boolean = False, Optional ByVal pHurry As Boolean = False)
@@ -107,7 +113,7 @@ Boucle:
         If pWait Then
             Dim oTick As Integer = Environment.TickCount
             Do While (Not mThread Is Nothing) AndAlso mThread.IsAlive
-                If pHurry AndAlso (Environment.TickCount - 5000) < oTick Then
+                If pHurry AndAlso (Environment.TickCount - 5000) > oTick Then
                     oTick = Environment.TickCount
                     mThread.Abort()
                 Else

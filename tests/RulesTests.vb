@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules that the jobs rest on: name matching, the worker threads' retry, the MD5 of a file
+''' The rules that the jobs rest on: name matching, the worker threads' retry and stop, the MD5 of a file
 ''' that cannot be read.
 ''' </summary>
 Public Class RulesTests
@@ -39,6 +39,24 @@ Public Class RulesTests
             PumpUntil(Function() Not lThread.IsRun)
             Assert.Equal(If(lRetry, 2, 1), lRuns)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub StopAllThreads_WaitAndHurryEndsAWorkerThatIgnoresTheStop()
+        Dim lStarted As Boolean = False
+        Dim lWorker As New ClsDelegateThread("t",
+            Sub(t)
+                lStarted = True
+                Threading.Thread.Sleep(Threading.Timeout.Infinite)
+            End Sub,
+            Function(t, ex) False)
+        PumpUntil(Function() lStarted)
+        Dim lStop As New Threading.Thread(Sub() ClsBaseThread.StopAllThreads(True, True))
+        lStop.IsBackground = True
+        lStop.Start()
+        PumpUntil(Function() Not lStop.IsAlive)
+        Assert.False(lWorker.IsRun)
+        Assert.Empty(ClsBaseThread.GetObjects(Nothing))
     End Sub
 
     <Fact>
