@@ -105,7 +105,6 @@ Friend Class ClsWork
                 Me.mLstFil1(Path.GetFileName(Rec2).ToLower) = New ClsFichier(Rec2)
                 Me.mPB2Val += 1
             Next
-            Me.mPB2Val = 2
             For Each Rec2 As String In Directory.GetDirectories(Rec)
                 Me.mLbl1 = Rec2
                 If (Me.mCanRun = False) Then Exit Sub
@@ -135,7 +134,6 @@ Friend Class ClsWork
                 Me.mLstFil2(Path.GetFileName(Rec2).ToLower) = New ClsFichier(Rec2)
                 Me.mPB2Val += 1
             Next
-            Me.mPB2Val = 2
             For Each Rec2 As String In Directory.GetDirectories(Rec)
                 Me.mLbl1 = Rec2
                 If (Me.mCanRun = False) Then Exit Sub
@@ -242,10 +240,10 @@ Friend Class ClsWork
             Dir1 = pDir1.LstDir : Dir2 = pDir2.LstDir : Fil1 = pDir1.LstFil : Fil2 = pDir2.LstFil
             Me.mLbl1 = pDir1.PathName
         End If
-        Me.mPB2Max = Fil1.Count : Me.mPB2Val = 0
+        Me.mPB2Max = Fil2.Count : Me.mPB2Val = 0
         Dim Fic As ClsFichier = Nothing
         For Each Rec As ClsFichier In Fil2.Values
-            Me.mPB2Val = 1 : Me.mLbl2 = Rec.FileName
+            Me.mPB2Val += 1 : Me.mLbl2 = Rec.FileName
             If Fil1.TryGetValue(Me.mLbl2.ToLower, Fic) = False Then
                 If pDir2 Is Nothing Then
                     ' At the root, the missing side 1 path is built on the first root of group 1.
