@@ -475,6 +475,7 @@ Friend Class FrmPrinc
     ''' </summary>
     Private Sub SubThreadCopy(ByVal pThread As ClsDelegateThread(Of ClsCopyElement()), ByVal pParams As ClsCopyElement())
         Dim lLstMatch As New List(Of ClsCopyElement)
+        Dim lErr As String = ""
         Dim lStackDir As New Stack(Of ClsCopyElement)
         For Each lParam As ClsCopyElement In pParams
             lStackDir.Push(lParam)
@@ -512,13 +513,15 @@ Friend Class FrmPrinc
                 If Not IO.Directory.Exists(IO.Path.GetDirectoryName(lParam.File2)) Then
                     IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(lParam.File2))
                 End If
-                ' An existing destination is overwritten. A failure on one file is ignored and the
-                ' loop goes on with the next.
+                ' An existing destination is overwritten. A failure on one file is reported at the
+                ' end and the loop goes on with the next.
                 IO.File.Copy(lParam.File1, lParam.File2, True)
             Catch lEx As Exception
+                lErr &= ControlChars.NewLine & lEx.Message
             End Try
         Next
         lFrm.Close()
+        If lErr <> "" Then MessageBox.Show("Erreur lors de la copie : " & lErr, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Sub
 
     ''' <summary>
@@ -527,6 +530,7 @@ Friend Class FrmPrinc
     ''' </summary>
     Private Sub SubThreadSuppr(ByVal pThread As ClsDelegateThread(Of ClsCopyElement()), ByVal pParams As ClsCopyElement())
         Dim lLstMatch As New List(Of String)
+        Dim lErr As String = ""
         Dim lStackDir As New Stack(Of String)
         For Each lParam As ClsCopyElement In pParams
             lStackDir.Push(lParam.File1)
@@ -558,14 +562,16 @@ Friend Class FrmPrinc
             Application.DoEvents()
             Try 'Delete
                 ' The file may have vanished since it was listed, so it is checked again before
-                ' deletion. Errors on a single file are ignored.
+                ' deletion. Errors on a single file are reported at the end.
                 If IO.File.Exists(lParam) Then
                     IO.File.Delete(lParam)
                 End If
             Catch lEx As Exception
+                lErr &= ControlChars.NewLine & lEx.Message
             End Try
         Next
         lFrm.Close()
+        If lErr <> "" Then MessageBox.Show("Erreur lors de la suppression : " & lErr, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Warning)
     End Sub
     Private Function ErrThread(ByVal pThread As ClsDelegateThread(Of ClsCopyElement()), ByVal pParams As ClsCopyElement(), ByVal pEx As Exception) As Boolean
         MessageBox.Show("Exception lors de la copie/suppression : " & ControlChars.NewLine & pEx.ToString, "Erreur")
