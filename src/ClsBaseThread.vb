@@ -53,12 +53,12 @@ Public MustInherit Class ClsBaseThread
         End If
     End Sub
 
-    Friend Shared Function GetObjects(ByVal [Object] As System.Type) As List(Of ClsBaseThread)
+    Friend Shared Function GetObjects(ByVal pType As System.Type) As List(Of ClsBaseThread)
         Dim oLst As New List(Of ClsBaseThread)
         SyncLock msLstThread
             For Each obj As ClsBaseThread In msLstThread
                 ' Passing Nothing returns every registered instance.
-                If obj IsNot Nothing AndAlso ([Object] Is Nothing OrElse [Object].IsInstanceOfType(obj)) Then
+                If obj IsNot Nothing AndAlso (pType Is Nothing OrElse pType.IsInstanceOfType(obj)) Then
                     oLst.Add(obj)
                 End If
             Next

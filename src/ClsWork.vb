@@ -108,15 +108,15 @@ Friend Class ClsWork
             For Each Rec2 As String In Directory.GetDirectories(Rec)
                 Me.mLbl1 = Rec2
                 If (Me.mCanRun = False) Then Exit Sub
-                Dim Fil As ClsDossier = Nothing
+                Dim Dos As ClsDossier = Nothing
                 ' Subfolders with the same name in several roots of a group share one entry, and
                 ' Work is called on it once per root.
-                If Me.mLstDir1.TryGetValue(Path.GetFileName(Rec2).ToLower, Fil) Then
-                    Fil.Work(Rec2)
+                If Me.mLstDir1.TryGetValue(Path.GetFileName(Rec2).ToLower, Dos) Then
+                    Dos.Work(Rec2)
                 Else
                     Me.mLstDir1(Path.GetFileName(Rec2).ToLower) = New ClsDossier(Path.GetFileName(Rec2))
-                    Fil = Me.mLstDir1(Path.GetFileName(Rec2).ToLower)
-                    Fil.Work(Rec2)
+                    Dos = Me.mLstDir1(Path.GetFileName(Rec2).ToLower)
+                    Dos.Work(Rec2)
                 End If
                 Me.mPB2Val += 1
             Next
@@ -137,13 +137,13 @@ Friend Class ClsWork
             For Each Rec2 As String In Directory.GetDirectories(Rec)
                 Me.mLbl1 = Rec2
                 If (Me.mCanRun = False) Then Exit Sub
-                Dim Fil As ClsDossier = Nothing
-                If Me.mLstDir2.TryGetValue(Path.GetFileName(Rec2).ToLower, Fil) Then
-                    Fil.Work(Rec2)
+                Dim Dos As ClsDossier = Nothing
+                If Me.mLstDir2.TryGetValue(Path.GetFileName(Rec2).ToLower, Dos) Then
+                    Dos.Work(Rec2)
                 Else
                     Me.mLstDir2(Path.GetFileName(Rec2).ToLower) = New ClsDossier(Path.GetFileName(Rec2))
-                    Fil = Me.mLstDir2(Path.GetFileName(Rec2).ToLower)
-                    Fil.Work(Rec2)
+                    Dos = Me.mLstDir2(Path.GetFileName(Rec2).ToLower)
+                    Dos.Work(Rec2)
                 End If
                 Me.mPB2Val += 1
             Next
